@@ -300,12 +300,13 @@ Public Class MortgageReport
                 ypos += lineHeight
             End While
 
-            ' Resetting textOffset after the last page lets the same document be printed again
-            ' from the top.
+            ' Resetting textOffset and PageNumber after the last page lets the same document be
+            ' printed again from the top.
             If doc.textOffset <= doc.Text.GetUpperBound(0) Then
                 e.HasMorePages = True
             Else
                 doc.textOffset = 0 ' Reset textOffset
+                doc.PageNumber = 0
             End If
         End Using
     End Sub
