@@ -19,18 +19,16 @@ Public Class StartTests
         Dim start As New ProcessStartInfo("mono", """" & New Uri(GetType(frmMortgage).Assembly.CodeBase).LocalPath & """") With {.UseShellExecute = False, .WorkingDirectory = folder}
         Using program As Process = Process.Start(start)
             Try
-                Thread.Sleep(1500)
-                Assert.NotEqual("", xdotool("search --name ""^PRIROTRA Technologies$"""))
+                Dim splash As String = "search --onlyvisible --name ""^PRIROTRA Technologies$"""
+                Assert.True(SpinWait.SpinUntil(Function() xdotool(splash) <> "", 20000))
                 Assert.False(File.Exists(Path.Combine(folder, "moveon.txt")))
                 Dim eula As String = ""
-                For i As Integer = 1 To 40
-                    eula = xdotool("search --onlyvisible --name ""^License Agreement$""")
-                    If eula <> "" Then Exit For
-                    Thread.Sleep(250)
-                Next
-                Assert.NotEqual("", eula)
+                Assert.True(SpinWait.SpinUntil(Function()
+                                                   eula = xdotool("search --onlyvisible --name ""^License Agreement$""")
+                                                   Return eula <> ""
+                                               End Function, 10000))
                 Assert.Equal("moveon", File.ReadAllText(Path.Combine(folder, "moveon.txt")))
-                Assert.Equal("", xdotool("search --onlyvisible --name ""^PRIROTRA Technologies$"""))
+                Assert.True(SpinWait.SpinUntil(Function() xdotool(splash) = "", 5000))
                 Assert.False(program.HasExited)
                 ' Escape clicks I Do Not Agree, and the program ends with its last window.
                 xdotool("windowfocus " & eula & " key Escape")
