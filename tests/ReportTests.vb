@@ -78,14 +78,12 @@ Public Class ReportTests
                    UI.WhenReport(Sub(report)
                                      report.btnClosingDateNow.PerformClick()
                                      Assert.Equal({Today.Month, Today.Year}, {CInt(report.ClosingMonthNumericUpDown.Value), CInt(report.ClosingYearNumericUpDown.Value)})
-                                     UI.WaitFor(Function() Not report.tmrClosingMonth.Enabled AndAlso Not report.tmrClosingYear.Enabled)
+                                     UI.WaitForRebuild(report)
                                      firstRows.Add(report.reportRichTextBox.Lines(0))
                                      report.ClosingMonthNumericUpDown.Value = 12
                                      report.ClosingYearNumericUpDown.Value = 2020
                                      firstRows.Add(report.reportRichTextBox.Lines(0))
-                                     UI.WaitFor(Function() False, 0.5)
-                                     report.ClosingYearNumericUpDown.Value = 2020
-                                     UI.WaitFor(Function() Not report.tmrClosingMonth.Enabled AndAlso Not report.tmrClosingYear.Enabled)
+                                     UI.WaitForRebuild(report)
                                      firstRows.Add(report.reportRichTextBox.Lines(0))
                                  End Sub)
                    f.btnShowReport.PerformClick()

@@ -124,9 +124,14 @@ Friend Module UI
     ''' </summary>
     Sub WhenReport(ByVal answer As Action(Of MortgageReport))
         WhenShown(Of MortgageReport)(Sub(report)
-                                         WaitFor(Function() Not report.tmrClosingMonth.Enabled AndAlso Not report.tmrClosingYear.Enabled)
+                                         WaitForRebuild(report)
                                          answer(report)
                                      End Sub)
+    End Sub
+
+    ''' <summary>Pumps messages until the report's one-second rebuild after a closing date change is done.</summary>
+    Sub WaitForRebuild(ByVal report As MortgageReport)
+        WaitFor(Function() Not report.tmrClosingMonth.Enabled AndAlso Not report.tmrClosingYear.Enabled)
     End Sub
 
     ''' <summary>Hands the text of the next message box (Mono keeps it in msgbox_text) to answer.</summary>
