@@ -24,10 +24,11 @@ Public Class MortgageReport
         = "—— ————  —————————————  ——————————————  ——————————————  —————————————"
 
     ''' <summary>
-    ''' Rounds up to the next whole cent; for example, 12.341 becomes 12.35.
+    ''' Rounds up to the next whole cent; for example, 12.341 becomes 12.35. The product is first
+    ''' rounded to a millionth of a cent, so binary error leaves a whole-cent amount as it is.
     ''' </summary>
     Private Function centCeiling(ByVal z As Double) As Double
-        Return Math.Ceiling(z * 100.0) / 100.0
+        Return Math.Ceiling(Math.Round(z * 100.0, 6)) / 100.0
     End Function
 
     Private Sub MortgageReport_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -213,6 +214,7 @@ Public Class MortgageReport
             .WindowState = FormWindowState.Maximized
         }
         preview.ShowDialog()
+        preview.Dispose()
     End Sub
 
     Private Sub printReport(ByVal sender As Object, e As EventArgs) Handles PrintAllToolStripMenuItem.Click, btnPrint.Click
@@ -299,6 +301,7 @@ Public Class MortgageReport
                 doc.textOffset += 1
                 ypos += lineHeight
             End While
+            BGColor.Dispose()
 
             ' Resetting textOffset and PageNumber after the last page lets the same document be
             ' printed again from the top.

@@ -159,8 +159,8 @@ Public Class frmMortgage
     End Sub
     '
     Private Function centCeiling(ByVal z As Double) As Double
-        ' Round up to the next cent.
-        Return Math.Ceiling(z * 100.0#) / 100.0#
+        ' Round up to the next cent, after rounding off binary error below a millionth of a cent.
+        Return Math.Ceiling(Math.Round(z * 100.0#, 6)) / 100.0#
     End Function
     '
     Private Sub btnFindPrincipal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPrincipal.Click
@@ -232,7 +232,9 @@ Public Class frmMortgage
             ' tmp2 is a monthly fraction, so multiplying by 1200 gives an annual percent: 0.005
             ' becomes 6.0.
             annualInterestRate.value = tmp2 * 1200.0#
-            If Double.IsNaN(annualInterestRate.value) Or Double.IsInfinity(annualInterestRate.value) Then
+            ' Payments that add up to no more than the principal leave no positive rate to find:
+            ' the search then ends at or near 0 and its result is not the answer.
+            If monthlyPayment.value * tmp1 <= principal.value Or Double.IsNaN(annualInterestRate.value) Or Double.IsInfinity(annualInterestRate.value) Then
                 MsgBox("Annual interest rate can not be calculated for these values.", MsgBoxStyle.Exclamation)
                 Me.txtAnnualInterestRate.Text = String.Empty
                 Me.txtAnnualInterestRate.Modified = True
@@ -346,6 +348,7 @@ Public Class frmMortgage
         Dim msgBoxReturnValue As Windows.Forms.DialogResult
         Dim mortgageReportObject As New MortgageReport
         msgBoxReturnValue = mortgageReportObject.ShowDialog()
+        mortgageReportObject.Dispose()
     End Sub
     ' 
 
@@ -360,6 +363,7 @@ Public Class frmMortgage
     Private Sub getValuesAndSetEnabledStatus()
         ' Get values from textboxes and disable each Find button unless the other three input values are valid,
         ' and the report unless all four are valid.
+        Dim edited As Boolean = Me.txtPrincipal.Modified Or Me.txtAnnualInterestRate.Modified Or Me.txtDurationYears.Modified Or Me.txtMonthlyPayment.Modified
         If (Me.txtPrincipal.Modified) Then
             Try
                 principal.value = CType(txtPrincipal.Text, Double)
@@ -404,8 +408,9 @@ Public Class frmMortgage
         Me.btnFindAnnualInterestRate.Enabled = principal.isValid() And durationYears.isValid() And monthlyPayment.isValid()
         Me.btnFindDurationYears.Enabled = principal.isValid() And annualInterestRate.isValid() And monthlyPayment.isValid()
         Me.btnFindMonthlyPayment.Enabled = principal.isValid() And annualInterestRate.isValid() And durationYears.isValid()
-        ' This only disables the report. Enabling it happens solely after a successful Find.
-        If Not principal.isValid() Or Not annualInterestRate.isValid() Or Not durationYears.isValid() Or Not monthlyPayment.isValid() Then
+        ' This only disables the report, also after an edit, whose totals are stale. Enabling it
+        ' happens solely after a successful Find.
+        If edited Or Not principal.isValid() Or Not annualInterestRate.isValid() Or Not durationYears.isValid() Or Not monthlyPayment.isValid() Then
             clearTotals()
             Me.btnShowReport.Enabled = False
             Me.ShowReportToolStripMenuItem.Enabled = False

@@ -46,8 +46,8 @@ Public Class main
             J = I / 1200.0
             N = L * 12.0
             ' Standard level-payment formula. For P=100000, I=6, L=30: J=0.005, N=360, M is about
-            ' 599.55. A zero rate makes this 0/0, so M is NaN.
-            M = P * J / (1.0 - (1.0 + J) ^ (-N))
+            ' 599.55. A zero rate has no interest, so M is the principal divided by the months.
+            M = If(J = 0, P / N, P * J / (1.0 - (1.0 + J) ^ (-N)))
             Dim k As Integer
             rtb1.Clear()
             For k = 1 To L
@@ -56,7 +56,7 @@ Public Class main
                     C = M - H
                     ' Q still holds last month's balance here because it is only reassigned on the
                     ' next line, so this test must stay above Q = P - C.
-                    If M > Q And k = L And k1 = 12 Then M = Q
+                    If M > Q + H And k = L And k1 = 12 Then M = Q + H
                     Q = P - C
 
 
@@ -88,7 +88,7 @@ Public Class main
             End Try
             J = I / 1200.0
             N = L * 12.0
-            M = P * J / (1.0 - (1 + J) ^ (-N))
+            M = If(J = 0, P / N, P * J / (1.0 - (1 + J) ^ (-N)))
             rtb1.Clear()
             For k = 1 To L
                 For k1 = 1 To 12
@@ -96,7 +96,7 @@ Public Class main
                     C = M - H
                     ' Same ordering rule as the US branch: Q is the previous month's balance until
                     ' the next line runs.
-                    If M > Q And k1 = 12 And k = L Then M = Q
+                    If M > Q + H And k1 = 12 And k = L Then M = Q + H
                     Q = P - C
 
 
@@ -128,15 +128,13 @@ Public Class main
         strDocument = strDocument + "Interest: " + tbInterest.Text + vbCrLf
         strDocument = strDocument + "Length in Years: " + tbLength.Text + vbCrLf + vbCrLf + vbCrLf
         strDocument = strDocument + rtb1.Text
-        ' The file is created in the working directory and replaced on every print, then read back
-        ' line by line while printing.
-        Dim fs As FileStream = New FileStream("Print.txt", FileMode.Create, FileAccess.Write)
-        Dim sw As StreamWriter = New StreamWriter(fs)
-        sw.Write(strDocument)
-        sw.Close()
-
-
         Try
+            ' The file is created in the working directory and replaced on every print, then read
+            ' back line by line while printing; a failure to write it is shown like any other.
+            Dim fs As FileStream = New FileStream("Print.txt", FileMode.Create, FileAccess.Write)
+            Dim sw As StreamWriter = New StreamWriter(fs)
+            sw.Write(strDocument)
+            sw.Close()
 
             ' pageprint reads from this shared reader, so it must be open before pd.Print runs.
             file = New StreamReader("Print.txt")            'create the stream that gets the text for printin
@@ -227,6 +225,7 @@ Public Class main
     Private Sub beginprint(ByVal sender As Object, ByVal e As PrintEventArgs)
         'This is executed before the print process starts.
         Dim ps As PageSettings = pd.DefaultPageSettings
+        pages = 0
         pf = New Font("Times New Roman", 10)        'detemrine or create the font that will be used to print
 
     End Sub

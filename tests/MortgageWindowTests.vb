@@ -95,6 +95,10 @@ Public Class MortgageWindowTests
                    Dim f = UI.ShowMortgage("100000", "6", "30", "")
                    f.btnFindMonthlyPayment.PerformClick()
                    Assert.True(f.btnFindPrincipal.Enabled)
+                   ' Another valid number leaves the found totals stale until the next Find.
+                   UI.Type(f.txtPrincipal, "200000")
+                   Assert.False(f.btnShowReport.Enabled)
+                   Assert.Equal("Click a Find button", f.txtTotalPaid.Text)
 
                    UI.Type(f.txtAnnualInterestRate, "abc")
                    Assert.Equal(f.annualInterestRate.invalidMessage, f.myErrorProvider.GetError(f.txtAnnualInterestRate))
