@@ -1,5 +1,3 @@
-Imports System.IO
-
 ''' <summary>The earlier version's window, which nothing in this version opens.</summary>
 Public Class MainTests
     Inherits FormTests
@@ -14,8 +12,8 @@ Public Class MainTests
                    window.tbInterest.Text = "6"
                    window.tbLength.Text = "2"
                    window.btnSubmit.PerformClick()
-                   Dim last As String() = window.rtb1.Lines.Skip(window.rtb1.Lines.Length - 6).ToArray()
-                   Assert.Equal({"Year 2 Month 12", "          Payment: 4432.06", "          Interest: 22.05", "          Principal: 4410.01", "          New Balance: 0"}, last.Take(5))
+                   Dim lines As String() = window.rtb1.Lines
+                   Assert.Equal({"Year 2 Month 12", "          Payment: 4432.06", "          Interest: 22.05", "          Principal: 4410.01", "          New Balance: 0"}, lines.Skip(lines.Length - 6).Take(5))
 
                    Dim folder As String = Environment.CurrentDirectory
                    Environment.CurrentDirectory = "/proc"
