@@ -18,7 +18,7 @@ Public Class frmMortgage
     Friend durationYears As New LoanParameter(myMin, 100.0#, "##0.000", "The loan duration (years) must be a number greater than 0.0 and no greater than 100.0.", errorValue)
     Friend monthlyPayment As New LoanParameter(myMin, 10000000.0#, "##,###,##0.00", "The monthly payment ($) must be a number greater than 0.00 and no greater than 10,000,000.", errorValue)
     '
-    Private Sub Mortgage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.[Load]
+    Private Sub Mortgage_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' Saved values must be loaded before the button states and error marks are computed from
         ' them.
         getMySettings()
@@ -345,9 +345,8 @@ Public Class frmMortgage
         ' memory while the report is open.
         normalizeTextBoxesText()
 
-        Dim msgBoxReturnValue As Windows.Forms.DialogResult
         Dim mortgageReportObject As New MortgageReport
-        msgBoxReturnValue = mortgageReportObject.ShowDialog()
+        mortgageReportObject.ShowDialog()
         mortgageReportObject.Dispose()
     End Sub
     ' 
@@ -455,9 +454,8 @@ Public Class frmMortgage
     End Sub
     '
     Private Sub AboutToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutToolStripMenuItem.Click
-        Dim msgBoxReturnValue As Windows.Forms.DialogResult
         Dim mortgageAboutBoxObject As New MortgageAboutBox
-        msgBoxReturnValue = mortgageAboutBoxObject.ShowDialog()
+        mortgageAboutBoxObject.ShowDialog()
     End Sub
     '
     Private Sub ShowInstructionsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ShowInstructionsToolStripMenuItem.Click
