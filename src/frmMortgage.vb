@@ -166,15 +166,16 @@ Public Class frmMortgage
     Private Sub btnFindPrincipal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindPrincipal.Click
         ' Calculate and show principal.
         If annualInterestRate.isValid() And durationYears.isValid() And monthlyPayment.isValid Then
-            Dim tmp, tmp1, tmp2 As Double
-            tmp1 = durationYears.value * 12.0#
+            Dim annuityNumerator, months, monthlyRate As Double
+            months = durationYears.value * 12.0#
             ' Annual percent / 1200 gives the monthly fraction, so 6% becomes 0.005.
-            tmp2 = annualInterestRate.value / 1200.0#
-            ' tmp = 1 - (1 + r)^-n. With r = 0.005 and n = 360, (1.005)^360 is about 6.0226, so
-            ' tmp is about 0.83396.
-            tmp = 1.0# - 1.0# / (1.0# + tmp2) ^ tmp1
-            ' P = M / r * tmp. A payment of 599.55 with the example above gives about 100,000.
-            principal.value = monthlyPayment.value / tmp2 * tmp
+            monthlyRate = annualInterestRate.value / 1200.0#
+            ' annuityNumerator = 1 - (1 + r)^-n. With r = 0.005 and n = 360, (1.005)^360 is about
+            ' 6.0226, so annuityNumerator is about 0.83396.
+            annuityNumerator = 1.0# - 1.0# / (1.0# + monthlyRate) ^ months
+            ' P = M / r * annuityNumerator. A payment of 599.55 with the example above gives about
+            ' 100,000.
+            principal.value = monthlyPayment.value / monthlyRate * annuityNumerator
             ' Double arithmetic does not throw on overflow or division by zero. An impossible
             ' combination shows up here as NaN or Infinity instead.
             If Double.IsNaN(principal.value) Or Double.IsInfinity(principal.value) Then
@@ -205,36 +206,34 @@ Public Class frmMortgage
     Private Sub btnFindAnnualInterestRate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindAnnualInterestRate.Click
         ' Calculate and show annual interest rate.
         If principal.isValid() And durationYears.isValid() And monthlyPayment.isValid Then
-            Dim tmp, tmp1, tmp2, tmp3, tmp4 As Double
+            Dim months, monthlyRate, lowRate, highRate As Double
 
             ' The following constitutes the standard mortgage formula.
-            tmp1 = durationYears.value * 12.0#
-            tmp2 = annualInterestRate.value / 1200.0#
-            tmp = 1.0# - 1.0# / (1.0# + tmp2) ^ tmp1
+            months = durationYears.value * 12.0#
+            monthlyRate = annualInterestRate.value / 1200.0#
             ' A bisection method is used to find the annual interest rate.
-            tmp3 = 0.0#
+            lowRate = 0.0#
             ' Bisection searches for the monthly rate between 0 and payment/principal. At that
             ' upper rate the interest alone equals the payment, so any finite term needs a lower
             ' rate. For example, 100,000 at 600 a month bounds the search at 0.006, which is 7.2%
             ' a year.
-            tmp4 = monthlyPayment.value / principal.value
-            Dim summ As Double = 0.0#
+            highRate = monthlyPayment.value / principal.value
+            Dim trialPayment As Double = 0.0#
             ' The loop stops once the payment computed from the trial rate is within 0.0001
             ' dollars of the entered payment.
-            While (Abs(summ - monthlyPayment.value) >= 0.0001)
-                tmp2 = (tmp3 + tmp4) / 2.0#
-                ' This is the standard payment formula evaluated at the trial rate. The earlier
-                ' tmp line is not used by the search.
-                summ = principal.value * tmp2 / (1.0# - 1.0# / (1.0# + tmp2) ^ tmp1)
-                If summ < monthlyPayment.value Then tmp3 = tmp2
-                If summ > monthlyPayment.value Then tmp4 = tmp2
+            While (Abs(trialPayment - monthlyPayment.value) >= 0.0001)
+                monthlyRate = (lowRate + highRate) / 2.0#
+                ' This is the standard payment formula evaluated at the trial rate.
+                trialPayment = principal.value * monthlyRate / (1.0# - 1.0# / (1.0# + monthlyRate) ^ months)
+                If trialPayment < monthlyPayment.value Then lowRate = monthlyRate
+                If trialPayment > monthlyPayment.value Then highRate = monthlyRate
             End While
-            ' tmp2 is a monthly fraction, so multiplying by 1200 gives an annual percent: 0.005
-            ' becomes 6.0.
-            annualInterestRate.value = tmp2 * 1200.0#
+            ' monthlyRate is a monthly fraction, so multiplying by 1200 gives an annual percent:
+            ' 0.005 becomes 6.0.
+            annualInterestRate.value = monthlyRate * 1200.0#
             ' Payments that add up to no more than the principal leave no positive rate to find:
             ' the search then ends at or near 0 and its result is not the answer.
-            If monthlyPayment.value * tmp1 <= principal.value Or Double.IsNaN(annualInterestRate.value) Or Double.IsInfinity(annualInterestRate.value) Then
+            If monthlyPayment.value * months <= principal.value Or Double.IsNaN(annualInterestRate.value) Or Double.IsInfinity(annualInterestRate.value) Then
                 MsgBox("Annual interest rate can not be calculated for these values.", MsgBoxStyle.Exclamation)
                 Me.txtAnnualInterestRate.Text = String.Empty
                 Me.txtAnnualInterestRate.Modified = True
@@ -258,16 +257,14 @@ Public Class frmMortgage
     Private Sub btnFindDurationYears_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindDurationYears.Click
         ' Calculate and show repayment period in years.
         If principal.isValid() And annualInterestRate.isValid() And monthlyPayment.isValid Then
-            Dim tmp, tmp1, tmp2, tmp3 As Double
+            Dim monthlyRate, months As Double
 
             ' The following constitutes the standard mortgage formula.
-            tmp1 = durationYears.value * 12.0#
-            tmp2 = annualInterestRate.value / 1200.0#
-            tmp = 1.0# - 1.0# / (1.0# + tmp2) ^ tmp1
+            monthlyRate = annualInterestRate.value / 1200.0#
             ' Solve for the number of months; then convert to years.
-            tmp3 = Math.Log(monthlyPayment.value / (monthlyPayment.value - principal.value * tmp2)) / Math.Log(1.0# + tmp2)
+            months = Math.Log(monthlyPayment.value / (monthlyPayment.value - principal.value * monthlyRate)) / Math.Log(1.0# + monthlyRate)
             ' The number of months need not be whole; for example, 300 months becomes 25 years.
-            durationYears.value = tmp3 / 12.0#
+            durationYears.value = months / 12.0#
             If Double.IsNaN(durationYears.value) Or Double.IsInfinity(durationYears.value) Then
                 MsgBox("Loan duration can not be calculated for these values.", MsgBoxStyle.Exclamation)
                 Me.txtDurationYears.Text = String.Empty
@@ -292,14 +289,14 @@ Public Class frmMortgage
     Private Sub btnFindMonthlyPayment_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFindMonthlyPayment.Click
         ' Calculate and show monthly payment.
         If principal.isValid() And annualInterestRate.isValid() And durationYears.isValid() Then
-            Dim tmp, tmp1, tmp2 As Double
+            Dim annuityNumerator, months, monthlyRate As Double
 
             ' The following constitutes the standard mortgage formula.
-            tmp1 = durationYears.value * 12.0#
-            tmp2 = annualInterestRate.value / 1200.0#
-            tmp = 1.0# - 1.0# / (1.0# + tmp2) ^ tmp1
-            ' M = P * r / tmp. For 100,000 at 6% over 30 years this is about 599.55.
-            monthlyPayment.value = principal.value * tmp2 / tmp
+            months = durationYears.value * 12.0#
+            monthlyRate = annualInterestRate.value / 1200.0#
+            annuityNumerator = 1.0# - 1.0# / (1.0# + monthlyRate) ^ months
+            ' M = P * r / annuityNumerator. For 100,000 at 6% over 30 years this is about 599.55.
+            monthlyPayment.value = principal.value * monthlyRate / annuityNumerator
             If Double.IsNaN(monthlyPayment.value) Or Double.IsInfinity(monthlyPayment.value) Then
                 MsgBox("Monthly payment can not be calculated for these values.", MsgBoxStyle.Exclamation)
                 Me.txtMonthlyPayment.Text = String.Empty
@@ -418,12 +415,12 @@ Public Class frmMortgage
     '
     Private Sub showTotals()
         ' Show total interest and total paid.
-        Dim tmp As Double
+        Dim totalPaid As Double
         ' Totals use months times the unrounded payment. For example, 360 * 599.55 = 215,838 paid,
         ' so interest is 115,838 on 100,000.
-        tmp = durationYears.value * 12.0# * monthlyPayment.value
-        Me.txtTotalInterest.Text = String.Format("{0:C2}", tmp - principal.value)
-        Me.txtTotalPaid.Text = String.Format("{0:C2}", tmp)
+        totalPaid = durationYears.value * 12.0# * monthlyPayment.value
+        Me.txtTotalInterest.Text = String.Format("{0:C2}", totalPaid - principal.value)
+        Me.txtTotalPaid.Text = String.Format("{0:C2}", totalPaid)
     End Sub
     '
     Private Sub clearTotals()
