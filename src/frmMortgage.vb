@@ -109,43 +109,43 @@ Public Class frmMortgage
         ' If it's a number, put in the textbox formatted, else put in the raw string.
 
         ' Get past setting for principal.
-        Dim stringY As String
-        stringY = GetSetting(My.Application.Info.Title, "MainWindow", "principal", "")
+        Dim savedSetting As String
+        savedSetting = GetSetting(My.Application.Info.Title, "MainWindow", "principal", "")
         Try
             ' Empty or non-numeric saved text throws here. The catch shows the raw text and leaves
             ' the value 0, so the field is marked invalid.
-            principal.value = CType(stringY, Double)
+            principal.value = CType(savedSetting, Double)
             Me.txtPrincipal.Text = principal.value.ToString(principal.format)
         Catch ex As Exception
-            Me.txtPrincipal.Text = stringY
-            principal.value = 0.0#
+            Me.txtPrincipal.Text = savedSetting
+            principal.value = errorValue
         End Try
         ' Get past setting for annual interest rate.
-        stringY = GetSetting(My.Application.Info.Title, "MainWindow", "interestRate", "")
+        savedSetting = GetSetting(My.Application.Info.Title, "MainWindow", "interestRate", "")
         Try
-            annualInterestRate.value = CType(stringY, Double)
+            annualInterestRate.value = CType(savedSetting, Double)
             Me.txtAnnualInterestRate.Text = annualInterestRate.value.ToString(annualInterestRate.format)
         Catch ex As Exception
-            Me.txtAnnualInterestRate.Text = stringY
-            annualInterestRate.value = 0.0#
+            Me.txtAnnualInterestRate.Text = savedSetting
+            annualInterestRate.value = errorValue
         End Try
         ' Get past setting for duration, in years.
-        stringY = GetSetting(My.Application.Info.Title, "MainWindow", "durationYears", "")
+        savedSetting = GetSetting(My.Application.Info.Title, "MainWindow", "durationYears", "")
         Try
-            durationYears.value = CType(stringY, Double)
+            durationYears.value = CType(savedSetting, Double)
             Me.txtDurationYears.Text = durationYears.value.ToString(durationYears.format)
         Catch ex As Exception
-            Me.txtDurationYears.Text = stringY
-            durationYears.value = 0.0#
+            Me.txtDurationYears.Text = savedSetting
+            durationYears.value = errorValue
         End Try
         ' Get past setting for monthly payment.
-        stringY = GetSetting(My.Application.Info.Title, "MainWindow", "monthlyPayment", "")
+        savedSetting = GetSetting(My.Application.Info.Title, "MainWindow", "monthlyPayment", "")
         Try
-            monthlyPayment.value = CType(stringY, Double)
+            monthlyPayment.value = CType(savedSetting, Double)
             Me.txtMonthlyPayment.Text = monthlyPayment.value.ToString(monthlyPayment.format)
         Catch ex As Exception
-            Me.txtMonthlyPayment.Text = stringY
-            monthlyPayment.value = 0.0#
+            Me.txtMonthlyPayment.Text = savedSetting
+            monthlyPayment.value = errorValue
         End Try
         ' Get past setting for showing tooltips.
         Try
@@ -366,7 +366,7 @@ Public Class frmMortgage
             Catch ex As Exception
                 ' Unparsable or empty text becomes 0, which is below the minimum given to every
                 ' LoanParameter, so the field counts as invalid.
-                principal.value = 0.0#
+                principal.value = errorValue
             Finally
                 ' Clearing Modified raises ModifiedChanged again. The nested call finds no box
                 ' modified and only refreshes the buttons.
@@ -377,7 +377,7 @@ Public Class frmMortgage
             Try
                 annualInterestRate.value = CType(txtAnnualInterestRate.Text, Double)
             Catch ex As Exception
-                annualInterestRate.value = 0.0#
+                annualInterestRate.value = errorValue
             Finally
                 Me.txtAnnualInterestRate.Modified = False
             End Try
@@ -386,7 +386,7 @@ Public Class frmMortgage
             Try
                 durationYears.value = CType(txtDurationYears.Text, Double)
             Catch ex As Exception
-                durationYears.value = 0.0#
+                durationYears.value = errorValue
             Finally
                 Me.txtDurationYears.Modified = False
             End Try
@@ -395,7 +395,7 @@ Public Class frmMortgage
             Try
                 monthlyPayment.value = CType(txtMonthlyPayment.Text, Double)
             Catch ex As Exception
-                monthlyPayment.value = 0.0#
+                monthlyPayment.value = errorValue
             Finally
                 Me.txtMonthlyPayment.Modified = False
             End Try
