@@ -224,7 +224,6 @@ Public Class main
 
     Private Sub beginprint(ByVal sender As Object, ByVal e As PrintEventArgs)
         'This is executed before the print process starts.
-        Dim ps As PageSettings = pd.DefaultPageSettings
         pages = 0
         pf = New Font("Times New Roman", 10)        'detemrine or create the font that will be used to print
 
