@@ -167,7 +167,7 @@ Public Class MortgageReport
         ClosingYearNumericUpDown.Value = Today.Year
     End Sub
 
-    Private Sub Close_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
         DialogResult = System.Windows.Forms.DialogResult.OK
         Close()
     End Sub
